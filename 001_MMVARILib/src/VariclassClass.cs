@@ -155,6 +155,21 @@ namespace MMVARILib
 		/// </summary>
 		[MethodImpl(MethodImplOptions.PreserveSig | MethodImplOptions.InternalCall, MethodCodeType=MethodCodeType.Runtime), DispId(-552)]
 		public virtual extern void AboutBox();
+		public virtual extern event _DMMVARIEvents_OnDrawWaveEventHandler OnDrawWave;
+		public virtual extern event _DMMVARIEvents_OnDrawFFTEventHandler OnDrawFFT;
+		public virtual extern event _DMMVARIEvents_OnGetTxCharEventHandler OnGetTxChar;
+		public virtual extern event _DMMVARIEvents_OnPTTEventHandler OnPTT;
+		public virtual extern event _DMMVARIEvents_OnTxStateEventHandler OnTxState;
+		public virtual extern event _DMMVARIEvents_OnPlayBackEventHandler OnPlayBack;
+		public virtual extern event _DMMVARIEvents_OnSpeedEventHandler OnSpeed;
+		public virtual extern event _DMMVARIEvents_OnClockAdjustEventHandler OnClockAdjust;
+		public virtual extern event _DMMVARIEvents_OnTimingEventHandler OnTiming;
+		public virtual extern event _DMMVARIEvents_OnTxCarrierEventHandler OnTxCarrier;
+		public virtual extern event _DMMVARIEvents_OnRxCarrierEventHandler OnRxCarrier;
+		public virtual extern event _DMMVARIEvents_OnNETEventHandler OnNET;
+		public virtual extern event _DMMVARIEvents_OnModeEventHandler OnMode;
+		public virtual extern event _DMMVARIEvents_OnRxCharEventHandler OnRxChar;
+		public virtual extern event _DMMVARIEvents_OnErrorEventHandler OnError;
 	}
 	/// <summary>
 	/// The ordinals of all these enums are fixed by the control's type library. Reordering or
@@ -232,5 +247,11 @@ namespace MMVARILib
 		public virtual extern void Draw(int dwHandle, short nIndex);
 		[MethodImpl(MethodImplOptions.PreserveSig | MethodImplOptions.InternalCall, MethodCodeType=MethodCodeType.Runtime), DispId(12)]
 		public virtual extern void DrawCustom(short wSig, short wSq, short fOver);
+		public virtual extern event _DXMMVLvlEvents_OnLMouseDownEventHandler OnLMouseDown;
+		public virtual extern event _DXMMVLvlEvents_OnLMouseUpEventHandler OnLMouseUp;
+		public virtual extern event _DXMMVLvlEvents_OnLMouseMoveEventHandler OnLMouseMove;
+		public virtual extern event _DXMMVLvlEvents_OnRMouseDownEventHandler OnRMouseDown;
+		public virtual extern event _DXMMVLvlEvents_OnRMouseUpEventHandler OnRMouseUp;
+		public virtual extern event _DXMMVLvlEvents_OnRMouseMoveEventHandler OnRMouseMove;
 	}
 }
