@@ -30,8 +30,8 @@ Module MainModule
                         ' The backup must come before conversion, because ConvertMMVariSettings
                         ' reads its source values from the Old copy. Overwriting replaces any
                         ' earlier backup.
-                        If File.Exists(folderpath + "\MMVariSettings.xml") Then
-                            File.Copy(folderpath + "\MMVariSettings.xml", folderpath + "\Old\MMVariSettings.xml", True)
+                        If File.Exists(folderpath + "\mmvarisettings.xml") Then
+                            File.Copy(folderpath + "\mmvarisettings.xml", folderpath + "\Old\mmvarisettings.xml", True)
                         End If
 
                         ConvertMMVariSettings(folderpath)

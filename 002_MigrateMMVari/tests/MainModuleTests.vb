@@ -1,0 +1,79 @@
+''' <summary>
+''' Runs MainModule.Main on a made-up profile tree, with LocalApplicationData pointed at
+''' Users\(user name)\AppData\Local inside it, as the program finds the profiles.
+''' </summary>
+Public Class MainModuleTests
+    Implements IDisposable
+
+    Private ReadOnly m_root As String = Path.Combine(Path.GetTempPath(), Path.GetRandomFileName())
+
+    Private Function SettingsFolder(ByVal profile As String) As String
+        Return Path.Combine(m_root, "Users", profile, "AppData", "Local", "Airlink Express")
+    End Function
+
+    ' Writes a settings file with all thirteen columns, as the program installs it.
+    Private Function WriteSettings(ByVal folder As String, ByVal frequency As String, ByVal wfgain As String) As String
+        Directory.CreateDirectory(folder)
+        Dim file As String = Path.Combine(folder, "mmvarisettings.xml")
+        System.IO.File.WriteAllText(file, "<NewDataSet><settings><frequency>" + frequency + "</frequency><mode>RTTY</mode>" +
+            "<afc>False</afc><sn>True</sn><spectrum>False</spectrum><power>50</power><filter>Wide</filter>" +
+            "<wfgain>" + wfgain + "</wfgain><playbackspeed>3</playbackspeed><fftcolor>green</fftcolor>" +
+            "<squelchlevel>30</squelchlevel><samplefrequency>8000</samplefrequency><txoffset>2</txoffset></settings></NewDataSet>")
+        Return file
+    End Function
+
+    Private Function ReadValue(ByVal file As String, ByVal column As String) As String
+        Dim ds As New DataSet
+        ds.ReadXml(file)
+        Return ds.Tables(0).Rows(0)(column).ToString
+    End Function
+
+    Private Sub Migrate(ByVal namedProfile As String)
+        Dim local As String = Path.Combine(m_root, "Users", Environment.UserName, "AppData", "Local")
+        Directory.CreateDirectory(local)
+        Environment.SetEnvironmentVariable("XDG_DATA_HOME", local)
+        MainModule.Main(New String() {namedProfile})
+    End Sub
+
+    <Fact>
+    Public Sub OtherProfileIsBackedUpAndRewrittenWithItsSchema()
+        Dim file As String = WriteSettings(SettingsFolder("bob"), "7040", "12")
+        Dim original As String = System.IO.File.ReadAllText(file)
+
+        Migrate("alice")
+
+        Assert.Equal(original, System.IO.File.ReadAllText(Path.Combine(SettingsFolder("bob"), "Old", "mmvarisettings.xml")))
+        Assert.Contains("<xs:schema", System.IO.File.ReadAllText(file))
+        Assert.Equal("7040", ReadValue(file, "frequency"))
+    End Sub
+
+    <Fact>
+    Public Sub NamedProfileTakesTheValuesOfItsOldCopyWithoutNewBackup()
+        Dim file As String = WriteSettings(SettingsFolder("alice"), "1500", "12")
+        Dim old As String = WriteSettings(Path.Combine(SettingsFolder("alice"), "Old"), "14070", "7")
+
+        Migrate("alice")
+
+        Assert.Equal("14070", ReadValue(file, "frequency"))
+        Assert.Equal("7", ReadValue(file, "wfgain"))
+        Assert.Equal("14070", ReadValue(old, "frequency"))
+    End Sub
+
+    <Fact>
+    Public Sub ProfileWithoutFilesIsSkippedAndUnreadableColumnFallsBackToDefault()
+        Directory.CreateDirectory(SettingsFolder("carol"))
+        Dim file As String = WriteSettings(SettingsFolder("alice"), "1500", "12")
+        WriteSettings(Path.Combine(SettingsFolder("alice"), "Old"), "14070", "loud")
+        Dim other As String = WriteSettings(SettingsFolder("bob"), "7040", "12")
+
+        Migrate("alice")
+
+        Assert.Empty(Directory.GetFiles(SettingsFolder("carol"), "*", SearchOption.AllDirectories))
+        Assert.Equal("10", ReadValue(file, "wfgain"))
+        Assert.Contains("<xs:schema", System.IO.File.ReadAllText(other))
+    End Sub
+
+    Public Sub Dispose() Implements IDisposable.Dispose
+        Directory.Delete(m_root, True)
+    End Sub
+End Class
