@@ -206,7 +206,7 @@ Public Class MMVariSettingsXML
         Try
             m_sn = mmvset_dr("sn")
         Catch ex As Exception
-            m_sn = False
+            m_sn = True
         End Try
         Try
             m_spectrum = mmvset_dr("spectrum")

@@ -8,7 +8,10 @@ Module MainModule
         ' converted from the copy already in its Old folder.
         Dim silObj As String = args(0)
         Dim folder_LocalApplicationData As String = System.Environment.GetFolderPath(Environment.SpecialFolder.LocalApplicationData)
-        Dim fldr() As String = Regex.Split(folder_LocalApplicationData, System.Environment.UserName)
+        ' The folder that holds the profiles is the parent of this user's profile folder, whose
+        ' name need not be the user name.
+        Dim folder_UserProfile As String = System.Environment.GetFolderPath(Environment.SpecialFolder.UserProfile)
+        Dim fldr() As String = {folder_UserProfile.Substring(0, folder_UserProfile.Length - Path.GetFileName(folder_UserProfile).Length), folder_LocalApplicationData.Substring(folder_UserProfile.Length)}
         Dim winFolder As String = fldr(0)
         Dim appDataFolder As String = fldr(1)
         Dim winFolderInfo As New DirectoryInfo(winFolder)

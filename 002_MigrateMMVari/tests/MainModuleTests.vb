@@ -1,6 +1,6 @@
 ''' <summary>
-''' Runs MainModule.Main on a made-up profile tree, with LocalApplicationData pointed at
-''' Users\(user name)\AppData\Local inside it, as the program finds the profiles.
+''' Runs the program on a made-up profile tree, with the user's profile folder pointed at
+''' Users\(user name) inside it and LocalApplicationData at its AppData\Local.
 ''' </summary>
 Public Class MainModuleTests
     Implements IDisposable
@@ -28,11 +28,19 @@ Public Class MainModuleTests
         Return ds.Tables(0).Rows(0)(column).ToString
     End Function
 
-    Private Sub Migrate(ByVal namedProfile As String)
-        Dim local As String = Path.Combine(m_root, "Users", Environment.UserName, "AppData", "Local")
+    ' Mono takes the user's profile folder from HOME when a process starts, so the program runs in
+    ' a process of its own.
+    Private Sub Migrate(ByVal namedProfile As String, Optional ByVal currentProfile As String = Nothing)
+        Dim home As String = Path.Combine(m_root, "Users", If(currentProfile, Environment.UserName))
+        Dim local As String = Path.Combine(home, "AppData", "Local")
         Directory.CreateDirectory(local)
-        Environment.SetEnvironmentVariable("XDG_DATA_HOME", local)
-        MainModule.Main(New String() {namedProfile})
+        Dim start As New ProcessStartInfo("mono", """" + GetType(MainModule).Assembly.Location + """ " + namedProfile)
+        start.UseShellExecute = False
+        start.EnvironmentVariables("HOME") = home
+        start.EnvironmentVariables("XDG_DATA_HOME") = local
+        Dim run As Process = Process.Start(start)
+        run.WaitForExit()
+        Assert.Equal(0, run.ExitCode)
     End Sub
 
     <Fact>
@@ -71,6 +79,15 @@ Public Class MainModuleTests
         Assert.Empty(Directory.GetFiles(SettingsFolder("carol"), "*", SearchOption.AllDirectories))
         Assert.Equal("10", ReadValue(file, "wfgain"))
         Assert.Contains("<xs:schema", System.IO.File.ReadAllText(other))
+    End Sub
+
+    <Fact>
+    Public Sub ProfilesAreFoundWhenTheUsersProfileFolderIsNotNamedAfterTheUser()
+        WriteSettings(SettingsFolder("bob"), "7040", "12")
+
+        Migrate("alice", "dave.WORKGROUP")
+
+        Assert.True(System.IO.File.Exists(Path.Combine(SettingsFolder("bob"), "Old", "mmvarisettings.xml")))
     End Sub
 
     Public Sub Dispose() Implements IDisposable.Dispose
