@@ -1,6 +1,5 @@
 Imports System
 Imports System.IO
-Imports System.Text.RegularExpressions
 Module MainModule
 
     Sub Main(ByVal args() As String)
