@@ -5,21 +5,20 @@ Module MainModule
     Sub Main(ByVal args() As String)
         ' The first argument names one profile folder. That profile takes no new backup and is
         ' converted from the copy already in its Old folder.
-        Dim silObj As String = args(0)
+        Dim namedProfile As String = args(0)
         Dim folder_LocalApplicationData As String = System.Environment.GetFolderPath(Environment.SpecialFolder.LocalApplicationData)
         ' The folder that holds the profiles is the parent of this user's profile folder, whose
         ' name need not be the user name.
         Dim folder_UserProfile As String = System.Environment.GetFolderPath(Environment.SpecialFolder.UserProfile)
-        Dim fldr() As String = {folder_UserProfile.Substring(0, folder_UserProfile.Length - Path.GetFileName(folder_UserProfile).Length), folder_LocalApplicationData.Substring(folder_UserProfile.Length)}
-        Dim winFolder As String = fldr(0)
-        Dim appDataFolder As String = fldr(1)
-        Dim winFolderInfo As New DirectoryInfo(winFolder)
-        For Each foundFolder As DirectoryInfo In winFolderInfo.GetDirectories()
-            Dim folderpath As String = winFolder + foundFolder.Name + appDataFolder + "\Airlink Express"
+        Dim profilesFolder As String = folder_UserProfile.Substring(0, folder_UserProfile.Length - Path.GetFileName(folder_UserProfile).Length)
+        Dim appDataFolder As String = folder_LocalApplicationData.Substring(folder_UserProfile.Length)
+        Dim profilesFolderInfo As New DirectoryInfo(profilesFolder)
+        For Each foundFolder As DirectoryInfo In profilesFolderInfo.GetDirectories()
+            Dim folderpath As String = profilesFolder + foundFolder.Name + appDataFolder + "\Airlink Express"
             ' An exception here skips only this profile, and the loop goes on with the next
             ' folder.
             Try
-                If foundFolder.Name = silObj Then
+                If foundFolder.Name = namedProfile Then
                     ConvertMMVariSettings(folderpath)
 
                 Else
