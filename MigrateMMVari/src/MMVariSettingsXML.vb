@@ -17,7 +17,7 @@ Public Class MMVariSettingsXML
     Private m_filter As String
     Private m_wfgain As Int32
     Private m_playbackspeed As Int32
-    Private m_fftscale As String
+    Private m_fftcolor As String
     Private m_squelchlevel As Int32
     Private m_samplefrequency As Int32
     Private m_txoffset As Int32
@@ -94,12 +94,12 @@ Public Class MMVariSettingsXML
             Me.m_playbackspeed = value
         End Set
     End Property
-    Public Property FFTScale() As String
+    Public Property FFTColor() As String
         Get
-            Return Me.m_fftscale
+            Return Me.m_fftcolor
         End Get
         Set(ByVal value As String)
-            Me.m_fftscale = value
+            Me.m_fftcolor = value
         End Set
     End Property
     Public Property SquelchLevel() As Int32
@@ -146,9 +146,7 @@ Public Class MMVariSettingsXML
         ' "False").
         mmvset_ds.Tables(0).Rows(0)("wfgain") = Me.m_wfgain.ToString
         mmvset_ds.Tables(0).Rows(0)("playbackspeed") = Me.m_playbackspeed.ToString
-        ' FFTScale is stored under the column named fftcolor, the same column the constructor
-        ' reads it from.
-        mmvset_ds.Tables(0).Rows(0)("fftcolor") = Me.m_fftscale
+        mmvset_ds.Tables(0).Rows(0)("fftcolor") = Me.m_fftcolor
         mmvset_ds.Tables(0).Rows(0)("squelchlevel") = Me.m_squelchlevel
         mmvset_ds.Tables(0).Rows(0)("samplefrequency") = Me.m_samplefrequency
         mmvset_ds.Tables(0).Rows(0)("txoffset") = Me.m_txoffset
@@ -170,7 +168,7 @@ Public Class MMVariSettingsXML
         m_filter = "None"
         m_wfgain = 10
         m_playbackspeed = 5
-        m_fftscale = "blue"
+        m_fftcolor = "blue"
         m_squelchlevel = 0
         m_samplefrequency = 11025
         m_txoffset = 0
@@ -234,9 +232,9 @@ Public Class MMVariSettingsXML
             m_playbackspeed = 5
         End Try
         Try
-            m_fftscale = mmvset_dr("fftcolor").ToString
+            m_fftcolor = mmvset_dr("fftcolor").ToString
         Catch ex As Exception
-            m_fftscale = "blue"
+            m_fftcolor = "blue"
         End Try
         Try
             m_squelchlevel = mmvset_dr("squelchlevel")

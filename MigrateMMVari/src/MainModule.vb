@@ -62,7 +62,7 @@ Module MainModule
         dstXML.Mode = srcXML.Mode
         dstXML.WFGain = srcXML.WFGain
         dstXML.PlaybackSpeed = srcXML.PlaybackSpeed
-        dstXML.FFTScale = srcXML.FFTScale
+        dstXML.FFTColor = srcXML.FFTColor
         dstXML.SquelchLevel = srcXML.SquelchLevel
         dstXML.SampleFrequency = srcXML.SampleFrequency
         dstXML.TXOffset = srcXML.TXOffset
