@@ -11,7 +11,7 @@ namespace MMVARILib
 	/// list of event interfaces requires.
 	/// </summary>
 	[Guid("9C0D49DD-5C05-456D-916B-98C4CF63172F")]
-	[ComImport, ClassInterface(ClassInterfaceType.None), TypeLibType((short) 0x22), ComSourceInterfaces("MMVARILib._DMMVARIEvents\0\0")]
+	[ComImport, ClassInterface(ClassInterfaceType.None), TypeLibType(TypeLibTypeFlags.FCanCreate | TypeLibTypeFlags.FControl), ComSourceInterfaces("MMVARILib._DMMVARIEvents\0\0")]
 	public class MMVARIClass : _DMMVARI, MMVARI, _DMMVARIEvents_Event
 	{
 		
@@ -237,7 +237,7 @@ namespace MMVARILib
 	/// event interface list.
 	/// </summary>
 	[Guid("438EF93A-939D-4B6B-93A7-DF09049B8514")]
-	[ComImport, ClassInterface(ClassInterfaceType.None), ComSourceInterfaces("MMVARILib._DXMMVLvlEvents\0\0"), TypeLibType((short) 0x22)]
+	[ComImport, ClassInterface(ClassInterfaceType.None), ComSourceInterfaces("MMVARILib._DXMMVLvlEvents\0\0"), TypeLibType(TypeLibTypeFlags.FCanCreate | TypeLibTypeFlags.FControl)]
 	public class XMMVLvlClass : _DXMMVLvl, XMMVLvl, _DXMMVLvlEvents_Event
 	{
 		

@@ -9,7 +9,7 @@ namespace MMVARILib {
     /// </summary>
     [ComImport]
     [Guid("10CAE028-61E1-457D-8616-274D34DA110D")]
-    [TypeLibType(4112)]
+    [TypeLibType(TypeLibTypeFlags.FHidden | TypeLibTypeFlags.FDispatchable)]
     [InterfaceType(ComInterfaceType.InterfaceIsIDispatch)]
     public interface _DMMVARI {
 

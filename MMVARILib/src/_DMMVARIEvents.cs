@@ -10,7 +10,7 @@ namespace MMVARILib {
     [ComImport]
     [Guid("77710981-37E2-42A5-B89E-37638EE10779")]
     [InterfaceType(ComInterfaceType.InterfaceIsIDispatch)]
-    [TypeLibType(4096)]
+    [TypeLibType(TypeLibTypeFlags.FDispatchable)]
     public interface _DMMVARIEvents {
 
         /// <summary>

@@ -7,7 +7,7 @@ namespace MMVARILib {
     /// on the control's connection point for _DMMVARIEvents, removing it unadvises the sink.
     /// </summary>
     [ComEventInterface(typeof(_DMMVARIEvents), typeof(_DMMVARIEvents_EventProvider))]
-    [TypeLibType(16)]
+    [TypeLibType(TypeLibTypeFlags.FHidden)]
     [ComVisible(false)]
     public interface _DMMVARIEvents_Event {
 

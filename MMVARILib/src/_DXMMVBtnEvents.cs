@@ -9,7 +9,7 @@ namespace MMVARILib {
     [InterfaceType(ComInterfaceType.InterfaceIsIDispatch)]
     [Guid("636224D0-2F16-4FE6-B2C9-EF06D770CA2C")]
     [ComImport]
-    [TypeLibType(4096)]
+    [TypeLibType(TypeLibTypeFlags.FDispatchable)]
     public interface _DXMMVBtnEvents {
 
         [MethodImpl(MethodImplOptions.InternalCall), PreserveSig]

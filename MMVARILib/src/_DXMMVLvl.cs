@@ -9,7 +9,7 @@ namespace MMVARILib {
     /// </summary>
     [ComImport]
     [Guid("6B314F73-EBB7-47A2-963E-732DEDF87C83")]
-    [TypeLibType(4112)]
+    [TypeLibType(TypeLibTypeFlags.FHidden | TypeLibTypeFlags.FDispatchable)]
     [InterfaceType(ComInterfaceType.InterfaceIsIDispatch)]
     public interface _DXMMVLvl {
 

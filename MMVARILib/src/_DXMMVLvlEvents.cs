@@ -7,7 +7,7 @@ namespace MMVARILib {
     /// Level meter mouse events; each reports the level at the pointer and not pixel coordinates.
     /// </summary>
     [Guid("5056F966-CBCD-4D96-B1EF-7BD85FFAE45B")]
-    [TypeLibType(4096)]
+    [TypeLibType(TypeLibTypeFlags.FDispatchable)]
     [ComImport]
     [InterfaceType(ComInterfaceType.InterfaceIsIDispatch)]
     public interface _DXMMVLvlEvents {

@@ -7,7 +7,7 @@ namespace MMVARILib {
     /// sink on the control's connection point for _DXMMVLvlEvents, removing it unadvises the sink.
     /// </summary>
     [ComEventInterface(typeof(_DXMMVLvlEvents), typeof(_DXMMVLvlEvents_EventProvider))]
-    [TypeLibType(16)]
+    [TypeLibType(TypeLibTypeFlags.FHidden)]
     [ComVisible(false)]
     public interface _DXMMVLvlEvents_Event {
 

@@ -7,7 +7,7 @@ namespace MMVARILib {
     /// Waterfall view dispatch interface; getter and setter pairs share one DispId as the property
     /// get and put of an indexed property.
     /// </summary>
-    [TypeLibType(4112)]
+    [TypeLibType(TypeLibTypeFlags.FHidden | TypeLibTypeFlags.FDispatchable)]
     [Guid("D821B75D-3E58-4A6E-A602-392FE4B90F50")]
     [ComImport]
     [InterfaceType(ComInterfaceType.InterfaceIsIDispatch)]

@@ -9,7 +9,7 @@ namespace MMVARILib {
     /// </summary>
     [ComImport]
     [Guid("C5F81D0F-BF24-4300-92FA-DFB6DE38C101")]
-    [TypeLibType(4096)]
+    [TypeLibType(TypeLibTypeFlags.FDispatchable)]
     [InterfaceType(ComInterfaceType.InterfaceIsIDispatch)]
     public interface _DXMMVViewEvents {
 
